@@ -56,8 +56,9 @@ Module modTests
         foldsel = System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\delete.me"
         Dim msgR As Integer = MessageBox.Show("For accurate results, please close all other programs before continuing", "NovaBench", _
         MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation)
-        ' 2 is DialogResult.Cancel.
+        ' 2 is DialogResult.Cancel; the slot taken above is given back, as testStop does.
         If msgR = 2 Then
+            globTests -= 1
             Exit Sub
         End If
         testPrep()
