@@ -19,6 +19,11 @@ Public Class MainForm
 			MessageBox.Show("NovaBench is already running", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
 			End
 		End If
+		' remove temperatuire control
+		tabTemp1 = Me.tabTemp
+		setTemp = False
+		Me.tabControl.TabPages.Remove(tabTemp1)
+		globTests = 0
 		' Show results if file is clicked on in explorer
 		Try
 			Dim args As String()
@@ -33,12 +38,7 @@ Public Class MainForm
 			Next
 		Catch
 		End Try
-		' remove temperatuire control
-		tabTemp1 = Me.tabTemp
-		setTemp = False
-		Me.tabControl.TabPages.Remove(tabTemp1)
 		' get system info
-		globTests = 0
 		Dim query = New Management.ManagementObjectSearcher("Select * from Win32_Processor")
 		Dim mos As Management.ManagementObjectCollection = query.Get()
 		' With several processors, the last one's name and speed are kept.
