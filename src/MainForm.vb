@@ -270,11 +270,14 @@ Public Class MainForm
 			If mChoice = Windows.Forms.DialogResult.Yes Then
 				' globTests drops by one whichever tab is closed, and the arrays keep their size.
 				globTests = globTests - 1
+				' Under Mono a tab page that holds the focus cannot be removed while selected.
+				Me.tabControl.Focus()
 				Me.tabControl.TabPages.Remove(Me.tabControl.SelectedTab)
                 Me.tabControl.SelectedIndex = globTests
 			End If
 		Else
 			globTests = globTests - 1
+			Me.tabControl.Focus()
 			Me.tabControl.TabPages.Remove(Me.tabControl.SelectedTab)
             Me.tabControl.SelectedIndex = globTests
 		End If
@@ -390,6 +393,7 @@ Public Class MainForm
 		' This undoes the increment made when the tab was opened.
 		globTests = globTests - 1
 		Me.tmrTemps.Enabled = False
+		Me.tabControl.Focus()
 		Me.tabControl.TabPages.Remove(tabTemp1)
 		Me.tabControl.SelectedIndex = globTests
 	End Sub
