@@ -129,10 +129,12 @@ Public Class MainForm
                     resTabName = "Results - " & System.IO.Path.GetFileName(file)
 				Else
 					MessageBox.Show("Invalid File", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+					globTests = globTests - 1
 					Exit Sub
 				End If
 			Else
 				MessageBox.Show("Invalid File", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+				globTests = globTests - 1
 				Exit Sub
 			End If
 		Else ' If new...
