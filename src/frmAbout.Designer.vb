@@ -46,7 +46,7 @@ Partial Class frmAbout
 		Me.MinimizeBox = False
 		Me.Name = "frmAbout"
 		Me.ShowInTaskbar = False
-		Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+		Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
 		Me.Text = "About NovaBench"
 		Me.ResumeLayout(False)
 	End Sub
