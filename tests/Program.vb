@@ -4,6 +4,7 @@
 ' on that thread, and answer its dialogs from a timer there, as a user would.
 Module Program
 	Private window As MainForm
+	Private marshal As Windows.Forms.Control
 	Private failure As Exception
 	Private ReadOnly answers As New Queue(Of Answer)
 
@@ -18,6 +19,13 @@ Module Program
 			' Forms would show a dialog that no one answers.
 			Dim ui As New Thread(Sub()
 				AddHandler Application.ThreadException, Sub(sender, e) failure = e.Exception
+				' Mono's MainForm.Invoke runs on the caller's thread, so calls go through a
+				' control whose handle is made here.
+				marshal = New Windows.Forms.Control()
+				marshal.CreateControl()
+				Dim answering As New Windows.Forms.Timer With {.Interval = 200}
+				AddHandler answering.Tick, AddressOf AnswerDialog
+				answering.Start()
 				novabench2.My.MyApplication.Main(New String() {})
 			End Sub)
 			ui.SetApartmentState(ApartmentState.STA)
@@ -27,11 +35,6 @@ Module Program
 				Thread.Sleep(100)
 				window = Application.OpenForms.OfType(Of MainForm)().FirstOrDefault()
 			Loop
-			window.Invoke(Sub()
-				Dim answering As New Windows.Forms.Timer With {.Interval = 200}
-				AddHandler answering.Tick, AddressOf AnswerDialog
-				answering.Start()
-			End Sub)
 		End If
 		Return window
 	End Function
@@ -40,7 +43,8 @@ Module Program
 	' have been met by then.
 	Sub OnUi(ByVal action As Action)
 		Try
-			Main().Invoke(action)
+			Main()
+			marshal.Invoke(action)
 		Finally
 			SyncLock answers
 				answers.Clear()
