@@ -56,7 +56,7 @@ Module modTests
         foldsel = System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\delete.me"
         Dim msgR As Integer = MessageBox.Show("For accurate results, please close all other programs before continuing", "NovaBench", _
         MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation)
-        ' 2 is DialogResult.Cancel; the slot taken above is given back, as testStop does.
+        ' 2 is DialogResult.Cancel; the slot taken above is given back, as for an aborted run.
         If msgR = 2 Then
             globTests -= 1
             Exit Sub
@@ -79,6 +79,9 @@ Module modTests
             nscore(globTests) = ((IntsAvg(globTests) + FloatsAvg(globTests) + EncryptAvg(globTests)) \ (IntsAvg(globTests) + FloatsAvg(globTests) + EncryptAvg(globTests)).ToString.Length * 90000) _
             + (sysmem \ 25) + WriteAvg(globTests) + (Math.Round(totalSpace(Left(System.Environment.SystemDirectory, 3)) / 1024 * 100000 / 100000, 0) \ 15) + ((LinesAvg(globTests) + ShapesAvg(globTests)) \ ((LinesAvg(globTests) + ShapesAvg(globTests)).ToString.Length * 125))
             MainForm.ShowResults("newnb")
+        Else
+            ' Gives back the aborted run's slot so the next testStart reuses it.
+            globTests -= 1
         End If
     End Sub
 
@@ -86,8 +89,6 @@ Module modTests
         flagStop = True
         fGfx.Hide()
         testEnd()
-        ' Gives back the aborted run's slot so the next testStart reuses it.
-        globTests -= 1
         MessageBox.Show("Test Aborted by User")
     End Sub
 

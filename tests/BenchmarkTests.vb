@@ -50,15 +50,32 @@ Public Class BenchmarkTests
 		Assert.Equal(before.Concat({"Results - Unsaved"}), TabTexts())
 	End Sub
 
+	' Clicks Stop in the progress window two seconds from now.
+	Private Function StopSoon() As System.Threading.Timer
+		Return New System.Threading.Timer(Sub() Main().BeginInvoke(Sub() Application.OpenForms.OfType(Of frmTest)().First(Function(f) f.Visible).btnStop.PerformClick()), Nothing, 2000, Timeout.Infinite)
+	End Function
+
 	<Fact>
 	Public Sub StopEndsTheRunWithNoResults()
 		Dim before As String() = TabTexts()
 		Dim prompt As Answer = Expect("OK")
 		Dim aborted As Answer = Expect("OK")
-		Dim stopper As New System.Threading.Timer(Sub() Main().BeginInvoke(Sub() Application.OpenForms.OfType(Of frmTest)().First(Function(f) f.Visible).btnStop.PerformClick()), Nothing, 2000, Timeout.Infinite)
+		Dim stopper As System.Threading.Timer = StopSoon()
 		Menu("Tests", "Run All Tests")
 		Assert.Equal("Test Aborted by User", aborted.Message)
 		Assert.Equal(before, TabTexts())
+	End Sub
+
+	<Fact>
+	Public Sub StoppedSingleTestLeavesTheNextRunItsTab()
+		Dim before As String() = TabTexts()
+		Dim aborted As Answer = Expect("OK")
+		Dim stopper As System.Threading.Timer = StopSoon()
+		Menu("Tests", "CPU Tests", "Floating Point Operations")
+		Assert.Equal("Test Aborted by User", aborted.Message)
+		RunAll()
+		Assert.Equal(before.Concat({"Results - Unsaved"}), TabTexts())
+		OnUi(Sub() Assert.Equal(before.Length, tabs.SelectedIndex))
 	End Sub
 
 	<Theory>
