@@ -163,8 +163,8 @@ Public Class MainForm
 		Catch
 		End Try
 		Me.tabControl.Controls.Add(newtab)
-        ' This assumes the new tab landed at position globTests.
-        Me.tabControl.SelectedTab = Me.tabControl.TabPages(globTests)
+        ' Closed tabs keep their slots, so the new tab's position need not be globTests.
+        Me.tabControl.SelectedTab = newtab
 		' add controls to new tab
 		Dim resScore As Label = New Label()
 		With resScore
@@ -270,25 +270,26 @@ Public Class MainForm
 			Dim mChoice As Integer
 			mChoice = MessageBox.Show("Close unsaved results?", "NovaBench", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
 			If mChoice = Windows.Forms.DialogResult.Yes Then
-				' globTests drops by one whichever tab is closed, and the arrays keep their size.
-				globTests = globTests - 1
+				' The slot is given back only when it is the highest, so that no open tab holds the
+				' next result's slot. The arrays keep their size.
+				If Me.tabControl.SelectedTab.TabIndex = globTests Then globTests = globTests - 1
 				' Under Mono a tab page that holds the focus cannot be removed while selected.
 				Me.tabControl.Focus()
 				Me.tabControl.TabPages.Remove(Me.tabControl.SelectedTab)
-                Me.tabControl.SelectedIndex = globTests
+                Me.tabControl.SelectedIndex = Me.tabControl.TabCount - 1
 			End If
 		Else
-			globTests = globTests - 1
+			If Me.tabControl.SelectedTab.TabIndex = globTests Then globTests = globTests - 1
 			Me.tabControl.Focus()
 			Me.tabControl.TabPages.Remove(Me.tabControl.SelectedTab)
-            Me.tabControl.SelectedIndex = globTests
+            Me.tabControl.SelectedIndex = Me.tabControl.TabCount - 1
 		End If
 	End Sub
 	Public Sub butCompareClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
 		Try
-            ' The selected tab's position is used as the array slot. Each value is paired with its
-            ' checksum in the query.
-            System.Diagnostics.Process.Start("http://scoresite.example/scores.php?os=" & encode(curOS(Me.tabControl.SelectedIndex)) & "&osc=" & checksum(curOS(Me.tabControl.SelectedIndex)) & "&pn=" & encode(curProc(Me.tabControl.SelectedIndex)) & "&pnc=" & checksum(curProc(Me.tabControl.SelectedIndex)) & "&ps=" & curSpeed(Me.tabControl.SelectedIndex) & "&psc=" & checksum(curSpeed(Me.tabControl.SelectedIndex)) & "&g=" & encode(curGPU(Me.tabControl.SelectedIndex)) & "&gc=" & checksum(curGPU(Me.tabControl.SelectedIndex)) & "&r=" & CStr(curMem(Me.tabControl.SelectedIndex)) & "&rc=" & checksum(curMem(Me.tabControl.SelectedIndex)) & "&bs=" & nscore(Me.tabControl.SelectedIndex) & "&bsc=" & checksum(nscore(Me.tabControl.SelectedIndex)) & "&hd=" & curSpace(Me.tabControl.SelectedIndex) & "&hdc=" & checksum(curSpace(Me.tabControl.SelectedIndex)))
+            ' TabIndex was set to globTests when the tab was built, so it picks this tab's slot.
+            ' Each value is paired with its checksum in the query.
+            System.Diagnostics.Process.Start("http://scoresite.example/scores.php?os=" & encode(curOS(Me.tabControl.SelectedTab.TabIndex)) & "&osc=" & checksum(curOS(Me.tabControl.SelectedTab.TabIndex)) & "&pn=" & encode(curProc(Me.tabControl.SelectedTab.TabIndex)) & "&pnc=" & checksum(curProc(Me.tabControl.SelectedTab.TabIndex)) & "&ps=" & curSpeed(Me.tabControl.SelectedTab.TabIndex) & "&psc=" & checksum(curSpeed(Me.tabControl.SelectedTab.TabIndex)) & "&g=" & encode(curGPU(Me.tabControl.SelectedTab.TabIndex)) & "&gc=" & checksum(curGPU(Me.tabControl.SelectedTab.TabIndex)) & "&r=" & CStr(curMem(Me.tabControl.SelectedTab.TabIndex)) & "&rc=" & checksum(curMem(Me.tabControl.SelectedTab.TabIndex)) & "&bs=" & nscore(Me.tabControl.SelectedTab.TabIndex) & "&bsc=" & checksum(nscore(Me.tabControl.SelectedTab.TabIndex)) & "&hd=" & curSpace(Me.tabControl.SelectedTab.TabIndex) & "&hdc=" & checksum(curSpace(Me.tabControl.SelectedTab.TabIndex)))
 		Catch
 		End Try
 	End Sub
@@ -361,11 +362,12 @@ Public Class MainForm
 	Public setTemp As Boolean
 	Public Sub CPUTemperaturesToolStripMenuItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
 		' setTemp keeps the tab from being inserted twice. It takes the position after the last
-		' result tab and counts toward globTests until closed.
+		' result tab and a slot, kept in its TabIndex as for result tabs, until closed.
 		If setTemp = False Then
 			globTests = globTests + 1
-            Me.tabControl.TabPages.Insert(globTests, tabTemp1)
-            Me.tabControl.SelectedIndex = globTests
+			tabTemp1.TabIndex = globTests
+            Me.tabControl.TabPages.Insert(Me.tabControl.TabCount, tabTemp1)
+            Me.tabControl.SelectedTab = tabTemp1
 			Me.tmrTemps.Enabled = True
 			setTemp = True
 		End If
@@ -392,12 +394,12 @@ Public Class MainForm
 	End Sub
 	Public Sub BtnTempCClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
 		setTemp = False
-		' This undoes the increment made when the tab was opened.
-		globTests = globTests - 1
+		' This undoes the increment made when the tab was opened, unless a later tab holds a slot.
+		If tabTemp1.TabIndex = globTests Then globTests = globTests - 1
 		Me.tmrTemps.Enabled = False
 		Me.tabControl.Focus()
 		Me.tabControl.TabPages.Remove(tabTemp1)
-		Me.tabControl.SelectedIndex = globTests
+		Me.tabControl.SelectedIndex = Me.tabControl.TabCount - 1
 	End Sub
 	Public Sub SaveResultsToolStripMenuItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
 		' Save does nothing unless the selected tab holds unsaved results.

@@ -116,9 +116,10 @@ Public Class BenchmarkTests
 		Return page
 	End Function
 
-	' Clicks a button of the results tab, which takes the focus as a click does.
+	' Selects the results tab and clicks its button, which takes the focus as a click does.
 	Private Sub ClickOn(ByVal page As TabPage, ByVal button As String)
 		OnUi(Sub()
+			tabs.SelectedTab = page
 			Dim target As Button = Control(Of Button)(page, button)
 			target.Focus()
 			target.PerformClick()
@@ -174,9 +175,15 @@ Public Class BenchmarkTests
 		ClickOn(page, "butClose")
 		Assert.Equal("Close unsaved results?", kept.Message)
 		Assert.Contains(page, tabs.TabPages.Cast(Of TabPage)())
+		' Results after the closed tab keep their figures when another run follows.
+		RunAll()
+		Dim later As TabPage = tabs.SelectedTab
+		Dim laterFigures As String = Figures(later)
 		Expect("Yes")
 		ClickOn(page, "butClose")
 		Assert.DoesNotContain(page, tabs.TabPages.Cast(Of TabPage)())
-		Assert.Equal(0, tabs.SelectedIndex)
+		Assert.Same(later, tabs.SelectedTab)
+		RunAll()
+		Assert.Equal(laterFigures, Figures(later))
 	End Sub
 End Class
