@@ -344,9 +344,8 @@ Public Class MainForm
 	End Sub
 	Public Sub WriteSpeedTestToolStripMenuItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
 		Me.fldrOpen.Description = "Select a location to write test file"
-		Me.fldrOpen.ShowDialog()
-		' Only an empty path skips the test. The dialog result is not checked.
-		If Me.fldrOpen.SelectedPath <> "" Then
+		' Cancel or an empty path skips the test.
+		If Me.fldrOpen.ShowDialog() = Windows.Forms.DialogResult.OK AndAlso Me.fldrOpen.SelectedPath <> "" Then
 			flagStop = False
 			testPrep()
 			' testWrite reads the target path from foldsel, so it must be set before the call.
@@ -404,8 +403,7 @@ Public Class MainForm
 	Public Sub SaveResultsToolStripMenuItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
 		' Save does nothing unless the selected tab holds unsaved results.
 		If Me.tabControl.SelectedTab.Text = "Results - Unsaved" Then
-            Me.saveFile.ShowDialog()
-			If Me.saveFile.FileName <> "" Then
+			If Me.saveFile.ShowDialog() = Windows.Forms.DialogResult.OK AndAlso Me.saveFile.FileName <> "" Then
                 ' The file is deleted first because AppendText appends to existing content.
                 If IO.File.Exists(Me.saveFile.FileName) Then
                     Kill(Me.saveFile.FileName)
@@ -457,8 +455,7 @@ Public Class MainForm
 		End If
 	End Sub
 	Public Sub OpenResultsToolStripMenuItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
-		Me.openFile.ShowDialog()
-		If Me.openFile.FileName <> "" Then
+		If Me.openFile.ShowDialog() = Windows.Forms.DialogResult.OK AndAlso Me.openFile.FileName <> "" Then
 			ShowResults(Me.openFile.FileName)
 		End If
 	End Sub

@@ -138,6 +138,14 @@ Public Class BenchmarkTests
 		Expect("Save", saved)
 		ClickOn(page, "butSave")
 		Assert.Equal("Results - " & Path.GetFileName(saved), page.Text)
+		' Cancel in the save dialog of other results leaves the saved file and that tab as they were.
+		Dim savedLines As String() = File.ReadAllLines(saved)
+		RunAll()
+		Dim other As TabPage = tabs.SelectedTab
+		Expect("Cancel")
+		ClickOn(other, "butSave")
+		Assert.Equal("Results - Unsaved", other.Text)
+		Assert.Equal(savedLines, File.ReadAllLines(saved))
 		Expect("Open", saved)
 		Menu("File", "Open Results")
 		Dim opened As TabPage = tabs.SelectedTab
@@ -162,6 +170,11 @@ Public Class BenchmarkTests
 		Menu("File", "Open Results")
 		Dim again As TabPage = tabs.SelectedTab
 		Assert.Equal(Figures(page), Figures(again))
+		' Cancel in the open dialog opens nothing.
+		Dim before As String() = TabTexts()
+		Expect("Cancel")
+		Menu("File", "Open Results")
+		Assert.Equal(before, TabTexts())
 		For Each results As TabPage In {again, opened, page}
 			ClickOn(results, "butClose")
 			Assert.DoesNotContain(results, tabs.TabPages.Cast(Of TabPage)())
