@@ -13,7 +13,7 @@ Module modMain
     'Declare space to see available space on hard drive
     Private Declare Ansi Function GetDiskFreeSpaceEx Lib "kernel32" Alias "GetDiskFreeSpaceExA" (ByVal lpDirectoryName As String, _
     ByRef lpFreeBytesAvailableToCaller As Long, ByRef lpTotalNumberOfBytes As Long, _
-    ByRef lpTotalNumberOfFreeBytes As Long) As Long
+    ByRef lpTotalNumberOfFreeBytes As Long) As Integer
 
     'Make String into MD5 Hash
     Public Function MD5Hash(ByVal InputStr As String) As String

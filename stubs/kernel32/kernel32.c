@@ -8,7 +8,7 @@
 #include <limits.h>
 #include <sys/statvfs.h>
 
-int64_t GetDiskFreeSpaceExA(const char *path, int64_t *available, int64_t *total, int64_t *free_bytes)
+int GetDiskFreeSpaceExA(const char *path, int64_t *available, int64_t *total, int64_t *free_bytes)
 {
     char dir[PATH_MAX];
     struct statvfs fs;
