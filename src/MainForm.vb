@@ -30,9 +30,8 @@ Public Class MainForm
 			args = Environment.GetCommandLineArgs
 			Dim argument As String
 			For Each argument In args
-				' This matches any argument ending in "nbr" in any case. An argument shorter than
-				' three characters throws, and the Catch then skips the remaining arguments.
-				If argument.Substring(argument.Length - 3, 3).ToLower = "nbr" Then
+				' This matches any argument ending in "nbr" in any case.
+				If Strings.Right(argument, 3).ToLower = "nbr" Then
 					ShowResults(argument)
 				End If
 			Next
@@ -109,6 +108,7 @@ Public Class MainForm
 				lines(lineno) = sr.ReadLine()
 				lineno += 1
 			End While
+			sr.Close()
 			If checksum("novabench2320") = lines(0) Then
 				If checksum(lines(1)) = lines(2) And checksum(lines(3)) = lines(4) And checksum(lines(5)) = lines(6) And checksum(lines(7)) = lines(8) And checksum(lines(9)) = lines(10) And checksum(lines(11)) = lines(12) And checksum(lines(13)) = lines(14) And checksum(lines(15)) = lines(16) And checksum(lines(17)) = lines(18) And checksum(lines(19)) = lines(20) And checksum(lines(21)) = lines(22) And checksum(lines(23)) = lines(24) And checksum(lines(25)) = lines(26) And checksum(lines(27)) = lines(28) Then
 					'complete valid
@@ -419,8 +419,9 @@ Public Class MainForm
                 tw.WriteLine(checksum(nscore(Me.tabControl.SelectedTab.TabIndex)))
                 ' Date, OS, processor, speed, memory, GPU and disk are taken from this machine at
                 ' save time, not from the tab's stored values.
-                tw.WriteLine(DateTime.Now)
-                tw.WriteLine(checksum(DateTime.Now))
+                Dim saveDate As String = DateTime.Now
+                tw.WriteLine(saveDate)
+                tw.WriteLine(checksum(saveDate))
                 tw.WriteLine(My.Computer.Info.OSFullName)
                 tw.WriteLine(checksum(My.Computer.Info.OSFullName))
                 tw.WriteLine(proctype)

@@ -209,6 +209,7 @@ Module modTests
             ' Rnd is in [0, 1), so colour parts run 0-254 and points stay within 550 x 400.
             Dim myPen As Pen = New Pen(Color.FromArgb(Int(255 * Rnd()), Int(255 * Rnd()), Int(255 * Rnd())), 1)
             a1.DrawLine(myPen, Int(550 * Rnd()), Int(400 * Rnd()), Int(550 * Rnd()), Int(400 * Rnd()))
+            myPen.Dispose()
         Loop Until tmrE Or flagStop
 
         a1.Dispose()
@@ -239,12 +240,14 @@ Module modTests
         Do
             Application.DoEvents()
             Iters += 1
+            Dim myBrush As SolidBrush = New SolidBrush(Color.FromArgb(Int(255 * Rnd()), Int(255 * Rnd()), Int(255 * Rnd())))
             ' Math.Round picks rectangle or ellipse about half the time each.
             If (Math.Round(Rnd())) = 0 Then
-                a.FillRectangle(New SolidBrush(Color.FromArgb(Int(255 * Rnd()), Int(255 * Rnd()), Int(255 * Rnd()))), Int(550 * Rnd()), Int(400 * Rnd()), Int(550 * Rnd()), Int(400 * Rnd()))
+                a.FillRectangle(myBrush, Int(550 * Rnd()), Int(400 * Rnd()), Int(550 * Rnd()), Int(400 * Rnd()))
             Else
-                a.FillEllipse(New SolidBrush(Color.FromArgb(Int(255 * Rnd()), Int(255 * Rnd()), Int(255 * Rnd()))), Int(550 * Rnd()), Int(400 * Rnd()), Int(550 * Rnd()), Int(400 * Rnd()))
+                a.FillEllipse(myBrush, Int(550 * Rnd()), Int(400 * Rnd()), Int(550 * Rnd()), Int(400 * Rnd()))
             End If
+            myBrush.Dispose()
         Loop Until tmrE Or flagStop
 
         a.Dispose()
@@ -255,10 +258,10 @@ Module modTests
     End Function
 
     Public Function testWrite() As Double
-        ' Free space is in megabytes; a skipped test returns 0, adding nothing to the write part
-        ' of the score.
-        If freeSpace(Left(AppDomain.CurrentDomain.BaseDirectory, 3)) < 150 Then
-            MessageBox.Show("There is less than 150MB of free space on the NovaBench install drive." & ControlChars.NewLine & "Hard drive write test will be skipped. Please free up space and try again.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        ' Free space is in megabytes, in the test file's folder; a skipped test returns 0,
+        ' adding nothing to the write part of the score.
+        If freeSpace(Left(foldsel, InStrRev(foldsel, "\"))) < 150 Then
+            MessageBox.Show("There is less than 150MB of free space on the drive of the test file." & ControlChars.NewLine & "Hard drive write test will be skipped. Please free up space and try again.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             testWrite = 0
             Exit Function
         End If
