@@ -163,7 +163,8 @@ Public Class MainForm
 		Catch
 		End Try
 		Me.tabControl.Controls.Add(newtab)
-        ' Closed tabs keep their slots, so the new tab's position need not be globTests.
+        ' A tab closed below the highest slot keeps its slot, so the new tab's position need not
+        ' be globTests.
         Me.tabControl.SelectedTab = newtab
 		' add controls to new tab
 		Dim resScore As Label = New Label()
