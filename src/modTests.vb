@@ -56,8 +56,8 @@ Module modTests
         foldsel = System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\delete.me"
         Dim msgR As Integer = MessageBox.Show("For accurate results, please close all other programs before continuing", "NovaBench", _
         MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation)
-        ' 2 is DialogResult.Cancel; the slot taken above is given back, as for an aborted run.
-        If msgR = 2 Then
+        ' On Cancel the slot taken above is given back, as for an aborted run.
+        If msgR = Windows.Forms.DialogResult.Cancel Then
             globTests -= 1
             Exit Sub
         End If
@@ -135,7 +135,7 @@ Module modTests
         Loop Until tmrE = True
         fTest.tmrProg.Enabled = False
         fTest.progress.Value = 100
-        testFloats = CInt(FloatsDone)
+        testFloats = FloatsDone
     End Function
 
     Public Function testInt() As Integer
@@ -160,7 +160,7 @@ Module modTests
         fTest.tmrProg.Enabled = False
         fTest.progress.Value = 100
 
-        testInt = CInt(IntsDone)
+        testInt = IntsDone
     End Function
 
     Public Function testMD5() As Integer
