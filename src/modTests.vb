@@ -169,8 +169,8 @@ Module modTests
         MainForm.StatusLabel.Text = "Running: MD5 hashing test..."
         fTest.tmrProg.Interval = 19
         fTest.tmrProg.Enabled = True
-        frmTest.tmrMain.Interval = 2000
-        frmTest.tmrMain.Enabled = True
+        fTest.tmrMain.Interval = 2000
+        fTest.tmrMain.Enabled = True
         tmrE = False
         Dim RunMD5 As Thread
         RunMD5 = New Thread(AddressOf clsTests.runMD5)
@@ -271,8 +271,8 @@ Module modTests
         MainForm.StatusLabel.Text = "Running: HDD write speed test..."
         fTest.tmrProg.Interval = 69
         fTest.tmrProg.Enabled = True
-        frmTest.tmrMain.Interval = 6000
-        frmTest.tmrMain.Enabled = True
+        fTest.tmrMain.Interval = 6000
+        fTest.tmrMain.Enabled = True
         tmrE = False
         wDel = False
         Dim RunW As Thread
