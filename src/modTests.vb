@@ -188,9 +188,9 @@ Module modTests
     End Function
 
     Public Function testLines() As Double
-        Dim a1 As System.Drawing.Graphics
-        a1 = fGfx.CreateGraphics
-        a1.Clear(Color.White)
+        Dim canvas As System.Drawing.Graphics
+        canvas = fGfx.CreateGraphics
+        canvas.Clear(Color.White)
         Dim Iters As Integer = 0
 
         fGfx.Show()
@@ -208,11 +208,11 @@ Module modTests
             Iters += 1
             ' Rnd is in [0, 1), so colour parts run 0-254 and points stay within 550 x 400.
             Dim myPen As Pen = New Pen(Color.FromArgb(Int(255 * Rnd()), Int(255 * Rnd()), Int(255 * Rnd())), 1)
-            a1.DrawLine(myPen, Int(550 * Rnd()), Int(400 * Rnd()), Int(550 * Rnd()), Int(400 * Rnd()))
+            canvas.DrawLine(myPen, Int(550 * Rnd()), Int(400 * Rnd()), Int(550 * Rnd()), Int(400 * Rnd()))
             myPen.Dispose()
         Loop Until tmrE Or flagStop
 
-        a1.Dispose()
+        canvas.Dispose()
         fTest.progress.Value = 100
         fGfx.Hide()
 
@@ -221,9 +221,9 @@ Module modTests
     End Function
 
     Public Function testShapes() As Double
-        Dim a As System.Drawing.Graphics
-        a = fGfx.CreateGraphics
-        a.Clear(Color.White)
+        Dim canvas As System.Drawing.Graphics
+        canvas = fGfx.CreateGraphics
+        canvas.Clear(Color.White)
         Dim Iters As Integer = 0
 
         fGfx.Show()
@@ -243,14 +243,14 @@ Module modTests
             Dim myBrush As SolidBrush = New SolidBrush(Color.FromArgb(Int(255 * Rnd()), Int(255 * Rnd()), Int(255 * Rnd())))
             ' Math.Round picks rectangle or ellipse about half the time each.
             If (Math.Round(Rnd())) = 0 Then
-                a.FillRectangle(myBrush, Int(550 * Rnd()), Int(400 * Rnd()), Int(550 * Rnd()), Int(400 * Rnd()))
+                canvas.FillRectangle(myBrush, Int(550 * Rnd()), Int(400 * Rnd()), Int(550 * Rnd()), Int(400 * Rnd()))
             Else
-                a.FillEllipse(myBrush, Int(550 * Rnd()), Int(400 * Rnd()), Int(550 * Rnd()), Int(400 * Rnd()))
+                canvas.FillEllipse(myBrush, Int(550 * Rnd()), Int(400 * Rnd()), Int(550 * Rnd()), Int(400 * Rnd()))
             End If
             myBrush.Dispose()
         Loop Until tmrE Or flagStop
 
-        a.Dispose()
+        canvas.Dispose()
         fTest.progress.Value = 100
         fGfx.Hide()
 
