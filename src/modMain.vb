@@ -72,7 +72,7 @@ Module modMain
     End Function
 
     Private Function BtoM(ByVal Bytes As Long) As Long
-        Dim MegaBytes As Double = CDbl(Bytes / 1024) / 1024
+        Dim MegaBytes As Double = Bytes / 1024 / 1024
         ' Rounds to two decimals and then to whole megabytes, e.g. 1,610,612,736 bytes gives 1536.
         Return CLng(Format(MegaBytes, "###,###,##0.00"))
     End Function
@@ -85,11 +85,8 @@ Module modMain
 
     'Encode string
     Public Function encode(ByVal dec As String) As String
-        Dim enc(dec.Length) As Byte
-        enc = System.Text.Encoding.ASCII.GetBytes(dec)
         ' Base64 of the ASCII bytes, which can be reversed.
-        Dim enc2 As String = Convert.ToBase64String(enc)
-        Return enc2
+        Return Convert.ToBase64String(System.Text.Encoding.ASCII.GetBytes(dec))
     End Function
 
 End Module
