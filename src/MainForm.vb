@@ -147,7 +147,7 @@ Public Class MainForm
              ' The multiply and divide by 100000 cancel, so this is the value / 1024 rounded to a
              ' whole number. For example, 250880 gives 245. Left(SystemDirectory, 3) is the system
              ' drive root.
-             curSpace(globTests) = CInt(Math.Round(CDbl(totalSpace(Strings.Left(Environment.SystemDirectory, 3))) / 1024 * 100000 / 100000, 0))
+             curSpace(globTests) = CInt(Math.Round(totalSpace(Strings.Left(Environment.SystemDirectory, 3)) / 1024 * 100000 / 100000, 0))
 			resTabName = "Results - Unsaved"
 		End If
 		Dim newtab As System.Windows.Forms.TabPage = New TabPage()
@@ -445,8 +445,8 @@ Public Class MainForm
                 tw.WriteLine(checksum(ShapesAvg(Me.tabControl.SelectedTab.TabIndex)))
 				' This uses the same disk formula as the fresh-run branch of ShowResults,
 				' recomputed now.
-				tw.WriteLine(Math.Round(CDbl(totalSpace(Strings.Left(Environment.SystemDirectory, 3))) / 1024 * 100000 / 100000, 0))
-				tw.WriteLine(checksum(Math.Round(CDbl(totalSpace(Strings.Left(Environment.SystemDirectory, 3))) / 1024 * 100000 / 100000, 0)))
+				tw.WriteLine(Math.Round(totalSpace(Strings.Left(Environment.SystemDirectory, 3)) / 1024 * 100000 / 100000, 0))
+				tw.WriteLine(checksum(Math.Round(totalSpace(Strings.Left(Environment.SystemDirectory, 3)) / 1024 * 100000 / 100000, 0)))
                 tw.WriteLine(WriteAvg(Me.tabControl.SelectedTab.TabIndex))
                 tw.WriteLine(checksum(WriteAvg(Me.tabControl.SelectedTab.TabIndex)))
 				tw.Close()

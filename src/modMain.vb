@@ -60,7 +60,7 @@ Module modMain
         End If
     End Function
 
-    Public Function totalSpace(ByVal Drive As String) As String
+    Public Function totalSpace(ByVal Drive As String) As Long
         Dim Available, Total, Free As Long
         Dim iRetVal As Long
         iRetVal = GetDiskFreeSpaceEx(Drive, Available, Total, Free)
