@@ -76,7 +76,7 @@ Public Class MainForm
 		testStart()
 	End Sub
 	Public Sub ShowResults(ByVal file As String)
-        Dim resTabName As String = 0
+        Dim resTabName As String
 		' "newnb" marks a fresh run. This branch neither increments globTests nor resizes the
 		' arrays, so it fills whatever slot globTests already indexes.
 		If file <> "newnb" Then ' if opening a result file
@@ -138,7 +138,7 @@ Public Class MainForm
 				Exit Sub
 			End If
 		Else ' If new...
-             curOS(globTests) = My.Computer.Info.OSFullName.ToString.Replace("Microsoft® Windows Vista™", "Microsoft Windows Vista")
+             curOS(globTests) = My.Computer.Info.OSFullName.Replace("Microsoft® Windows Vista™", "Microsoft Windows Vista")
              curDate(globTests) = DateTime.Now
              curMem(globTests) = sysmem
              curProc(globTests) = proctype
@@ -234,10 +234,10 @@ Public Class MainForm
 		tw.WriteLine("<body style='font-family:Verdana;font-size:11px'>")
         tw.WriteLine("<strong>NovaBench Score: " & nscore(globTests) & "</strong><br/><br/>")
         ' Text fields are HTML-encoded before going into the page, and numbers are written as is.
-        tw.WriteLine(System.Net.WebUtility.HtmlEncode(CStr(curDate(globTests))) & "<br/>")
-        tw.WriteLine(System.Net.WebUtility.HtmlEncode(CStr(curOS(globTests))) & "<br/>")
-        tw.WriteLine(System.Net.WebUtility.HtmlEncode(CStr(curProc(globTests))) & " @ " & curSpeed(globTests) & " MHz</br>")
-        tw.WriteLine("Graphics Card: " & System.Net.WebUtility.HtmlEncode(CStr(curGPU(globTests))) & "</br>")
+        tw.WriteLine(System.Net.WebUtility.HtmlEncode(curDate(globTests)) & "<br/>")
+        tw.WriteLine(System.Net.WebUtility.HtmlEncode(curOS(globTests)) & "<br/>")
+        tw.WriteLine(System.Net.WebUtility.HtmlEncode(curProc(globTests)) & " @ " & curSpeed(globTests) & " MHz</br>")
+        tw.WriteLine("Graphics Card: " & System.Net.WebUtility.HtmlEncode(curGPU(globTests)) & "</br>")
         ' The RAM score uses integer division, so 8192 MB \ 25 = 327.
         tw.WriteLine("<strong>" & curMem(globTests) & " MB System RAM (Score: " & curMem(globTests) \ 25 & ")</strong></br>")
         ' The CPU score is the sum divided by (digit count of the sum * 90000). For example,
