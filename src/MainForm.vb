@@ -19,7 +19,7 @@ Public Class MainForm
 			MessageBox.Show("NovaBench is already running", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
 			End
 		End If
-		' remove temperatuire control
+		' remove temperature control
 		tabTemp1 = Me.tabTemp
 		setTemp = False
 		Me.tabControl.TabPages.Remove(tabTemp1)
@@ -262,8 +262,7 @@ Public Class MainForm
         resWeb.Navigate("file://" & System.AppDomain.CurrentDomain.BaseDirectory & "temp" & globTests & ".html")
 	End Sub
 	Public Sub butSaveClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
-		' The sender is ignored by the save handler.
-		SaveResultsToolStripMenuItemClick(1, System.EventArgs.Empty)
+		SaveResultsToolStripMenuItemClick(sender, e)
 	End Sub
 	Public Sub butCloseClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
 		' Unsaved results are recognised only by the tab text. Saved tabs close without asking.
