@@ -20,9 +20,8 @@ Public Class MainForm
 			End
 		End If
 		' remove temperature control
-		tabTemp1 = Me.tabTemp
 		setTemp = False
-		Me.tabControl.TabPages.Remove(tabTemp1)
+		Me.tabControl.TabPages.Remove(Me.tabTemp)
 		globTests = 0
 		' Show results if file is clicked on in explorer
 		Try
@@ -357,16 +356,15 @@ Public Class MainForm
 			End If
 		End If
 	End Sub
-    Private tabTemp1 As System.Windows.Forms.TabPage
 	Public setTemp As Boolean
 	Public Sub CPUTemperaturesToolStripMenuItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
 		' setTemp keeps the tab from being inserted twice. It takes the position after the last
 		' result tab and a slot, kept in its TabIndex as for result tabs, until closed.
 		If setTemp = False Then
 			globTests = globTests + 1
-			tabTemp1.TabIndex = globTests
-            Me.tabControl.TabPages.Insert(Me.tabControl.TabCount, tabTemp1)
-            Me.tabControl.SelectedTab = tabTemp1
+			Me.tabTemp.TabIndex = globTests
+            Me.tabControl.TabPages.Insert(Me.tabControl.TabCount, Me.tabTemp)
+            Me.tabControl.SelectedTab = Me.tabTemp
 			Me.tmrTemps.Enabled = True
 			setTemp = True
 		End If
@@ -394,10 +392,10 @@ Public Class MainForm
 	Public Sub BtnTempCClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
 		setTemp = False
 		' This undoes the increment made when the tab was opened, unless a later tab holds a slot.
-		If tabTemp1.TabIndex = globTests Then globTests = globTests - 1
+		If Me.tabTemp.TabIndex = globTests Then globTests = globTests - 1
 		Me.tmrTemps.Enabled = False
 		Me.tabControl.Focus()
-		Me.tabControl.TabPages.Remove(tabTemp1)
+		Me.tabControl.TabPages.Remove(Me.tabTemp)
 		Me.tabControl.SelectedIndex = Me.tabControl.TabCount - 1
 	End Sub
 	Public Sub SaveResultsToolStripMenuItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
