@@ -269,20 +269,21 @@ Public Class MainForm
 			Dim mChoice As Integer
 			mChoice = MessageBox.Show("Close unsaved results?", "NovaBench", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
 			If mChoice = Windows.Forms.DialogResult.Yes Then
-				' The slot is given back only when it is the highest, so that no open tab holds the
-				' next result's slot. The arrays keep their size.
-				If Me.tabControl.SelectedTab.TabIndex = globTests Then globTests = globTests - 1
-				' Under Mono a tab page that holds the focus cannot be removed while selected.
-				Me.tabControl.Focus()
-				Me.tabControl.TabPages.Remove(Me.tabControl.SelectedTab)
-                Me.tabControl.SelectedIndex = Me.tabControl.TabCount - 1
+				CloseTab(Me.tabControl.SelectedTab)
 			End If
 		Else
-			If Me.tabControl.SelectedTab.TabIndex = globTests Then globTests = globTests - 1
-			Me.tabControl.Focus()
-			Me.tabControl.TabPages.Remove(Me.tabControl.SelectedTab)
-            Me.tabControl.SelectedIndex = Me.tabControl.TabCount - 1
+			CloseTab(Me.tabControl.SelectedTab)
 		End If
+	End Sub
+	' Removes a results or Temperature tab. Its slot, kept in its TabIndex, is given back only
+	' when it is the highest, so that no open tab holds the next result's slot. The arrays keep
+	' their size.
+	Private Sub CloseTab(ByVal page As TabPage)
+		If page.TabIndex = globTests Then globTests = globTests - 1
+		' Under Mono a tab page that holds the focus cannot be removed while selected.
+		Me.tabControl.Focus()
+		Me.tabControl.TabPages.Remove(page)
+		Me.tabControl.SelectedIndex = Me.tabControl.TabCount - 1
 	End Sub
 	Public Sub butCompareClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
 		Try
@@ -391,12 +392,8 @@ Public Class MainForm
 	End Sub
 	Public Sub BtnTempCClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
 		setTemp = False
-		' This undoes the increment made when the tab was opened, unless a later tab holds a slot.
-		If Me.tabTemp.TabIndex = globTests Then globTests = globTests - 1
 		Me.tmrTemps.Enabled = False
-		Me.tabControl.Focus()
-		Me.tabControl.TabPages.Remove(Me.tabTemp)
-		Me.tabControl.SelectedIndex = Me.tabControl.TabCount - 1
+		CloseTab(Me.tabTemp)
 	End Sub
 	Public Sub SaveResultsToolStripMenuItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
 		' Save does nothing unless the selected tab holds unsaved results.
